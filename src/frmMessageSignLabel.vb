@@ -1,0 +1,6 @@
+''' <summary>
+''' Empty form; the designer sets only its caption and scaling.
+''' </summary>
+Public Class frmMessageSignLabel
+
+End Class

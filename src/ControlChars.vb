@@ -1,0 +1,10 @@
+''' <summary>
+''' The framing characters of the sign's protocol, which Visual Basic's own ControlChars lacks; they
+''' are the Chr(1) to Chr(4) that clsDevice writes.
+''' </summary>
+Public Class ControlChars
+    Public Const SOH As Char = ChrW(1)
+    Public Const STX As Char = ChrW(2)
+    Public Const ETX As Char = ChrW(3)
+    Public Const EOT As Char = ChrW(4)
+End Class

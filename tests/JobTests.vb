@@ -1,0 +1,253 @@
+Imports System.IO
+
+''' <summary>One test for each job of shared/JOBS.md, through the program's own forms and classes.</summary>
+Public Class JobTests
+    Implements IDisposable
+
+    Private ReadOnly F1 As New KeyEventArgs(Keys.F1)
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        CloseWindows()
+    End Sub
+
+    <Fact>
+    Public Sub Job01_Start_ShowsSavedLabelsAndShakesHandsWithTheSign()
+        Using sign As New Sign("01020304")
+            Save("01020304", Label("DIESEL", "1.459", "01"))
+            Dim messages As List(Of String) = Nothing
+            Dim main As frmMain = Start(messages)
+            Assert.Empty(messages)
+            Dim shown As GroupBox = Labels(main).Single()
+            Assert.Equal("DIESEL", shown.Controls(5).Text)
+            Assert.Equal(1.459D, CType(shown.Controls(4), NumericUpDown).Value)
+            Assert.Equal(Color.Yellow, shown.Controls(4).ForeColor)
+            sign.WaitFor("handshake with password ""01020304"": accepted")
+            Assert.True(main.device.Connected)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Job02_F1_SwitchesBetweenPricesAndSettingsMenu()
+        Save("", Label("DIESEL", "1.459", "01"))
+        Dim main As frmMain = Start()
+        Dim shown As GroupBox = Labels(main).Single()
+        Raise(main.btnExit, "OnKeyDown", F1)
+        Assert.Equal(Color.Black, main.PanelLabels.BackColor)
+        Assert.True(main.btnUpdateDateTime.Visible)
+        Assert.False(main.PictureBoxUpdate.Visible)
+        Assert.True(shown.Controls(3).Visible)
+        Raise(main.ButtonAdd, "OnKeyDown", F1)
+        Assert.Equal(Color.DimGray, main.PanelLabels.BackColor)
+        Assert.False(main.btnUpdateDateTime.Visible)
+        Assert.True(main.PictureBoxUpdate.Visible)
+        Assert.False(shown.Controls(3).Visible)
+    End Sub
+
+    <Fact>
+    Public Sub Job03_AddPriceLabel_WithATabForEachDisplay()
+        Dim main As frmMain = Start()
+        Raise(main.btnExit, "OnKeyDown", F1)
+        Run(Sub() main.ButtonAdd.PerformClick(),
+            Sub(f)
+                Dim dialog As frmDeviceConfiguration = CType(f, frmDeviceConfiguration)
+                dialog.TextBoxDescription.Text = "UNLEADED 95"
+                dialog.btnNewPriceLabel.PerformClick()
+                dialog.btnNewPriceLabel.PerformClick()
+                dialog.btnDeletePriceLabel.PerformClick()
+                CType(dialog.TabControl1.TabPages(1).Controls(0).Controls(6), NumericUpDown).Value = 2
+                dialog.btnClose.PerformClick()
+            End Sub)
+        Assert.Equal("UNLEADED 95", Labels(main).Single().Controls(5).Text)
+        Dim added As frmDeviceConfiguration = frmMain.myDevices(0)
+        Assert.Equal({"01", "02"}, added.dev_communicationDevices.Where(Function(d) d IsNot Nothing).Select(Function(d) d.gasAddress))
+    End Sub
+
+    <Fact>
+    Public Sub Job04_RemoveTab_WhenNoneIsLeft_SaysSo()
+        Using dialog As New frmDeviceConfiguration
+            dialog.Show()
+            Assert.Empty(Run(Sub() dialog.btnDeletePriceLabel.PerformClick()))
+            Assert.Equal({"Δεν υπάρχουν άλλες καρτέλες για αφαίρεση"}, Run(Sub() dialog.btnDeletePriceLabel.PerformClick()))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Job05_DeleteLabel_RemovesItFromTheList()
+        Save("", Label("DIESEL", "1.459", "01"), Label("SUPER", "1.659", "02"))
+        Dim main As frmMain = Start()
+        Raise(main.btnExit, "OnKeyDown", F1)
+        Raise(Labels(main)(0).Controls(3), "OnClick", EventArgs.Empty)
+        Assert.Equal("SUPER", Labels(main).Single().Controls(5).Text)
+        Assert.Equal("SUPER", frmMain.myDevices.Cast(Of frmDeviceConfiguration).Single().dev_description)
+    End Sub
+
+    <Fact>
+    Public Sub Job06_ChangePriceOrBlankIt_MarksTheLabelAsNotSent()
+        Save("", Label("DIESEL", "1.459", "01"))
+        Dim main As frmMain = Start()
+        Dim price As NumericUpDown = Labels(main).Single().Controls(4)
+        price.Value = 1.5D
+        Assert.Equal(Color.White, price.ForeColor)
+        Assert.Equal(Color.Red, price.BackColor)
+        Assert.Equal(CStr(1.5D), frmMain.myDevices(0).dev_GasPrice)
+        CType(Labels(main).Single().Controls(0), CheckBox).Checked = True
+        Assert.True(frmMain.myDevices(0).dev_Blank)
+        Assert.False(price.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub Job07_SendChangedPrices_TheSignShowsThem()
+        Using sign As New Sign()
+            Save("", Label("DIESEL", "1.459", "01", "02"), Label("SUPER", "1.659", "03"))
+            Dim main As frmMain = Start()
+            Dim price As NumericUpDown = Labels(main)(0).Controls(4)
+            price.Value = 1.234D
+            Raise(main.PictureBoxUpdate, "OnClick", EventArgs.Empty)
+            sign.WaitFor("field 01 shows ""1.234"" steady")
+            sign.WaitFor("field 02 shows ""1.234"" steady")
+            Assert.DoesNotContain(sign.Output, Function(l) l.Contains("field 03"))
+            Assert.Equal(Color.Yellow, price.ForeColor)
+            Assert.Equal(Color.Black, price.BackColor)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Job08_SetDateAndTime_TheSignClockFollowsThisComputer()
+        Using sign As New Sign()
+            Save("")
+            Dim main As frmMain = Start()
+            Raise(main.btnExit, "OnKeyDown", F1)
+            Assert.Empty(Run(Sub() main.btnUpdateDateTime.PerformClick()))
+            sign.WaitFor("clock date " & Now.ToString("dd/MM/yyyy") & ", day of week " & CInt(Now.DayOfWeek))
+            sign.WaitFor("clock time " & Now.ToString("HH:"))
+            sign.WaitFor("clock daylight saving " & If(frmMain.DaylightSavingTime, "1", "0"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Job09_CommunicationSettings_KeepPortAndPassword()
+        Dim main As frmMain = Start()
+        Raise(main.btnExit, "OnKeyDown", F1)
+        main.btnCommSettings.PerformClick()
+        Dim settings As frmDeviceSettings = GasPriceManager.My.MyProject.Forms.frmDeviceSettings
+        Assert.True(settings.Visible)
+        Assert.False(main.Enabled)
+        settings.NumericUpDownCommunicationPort.Value = 3
+        settings.NumericUpDownPasswordPart1.Value = 1
+        settings.NumericUpDownPasswordPart2.Value = 12
+        settings.NumericUpDownPasswordPart3.Value = 100
+        settings.NumericUpDownPasswordPart4.Value = 255
+        settings.btnOK.PerformClick()
+        Assert.Equal("3", main.device.PortNumber)
+        Assert.Equal("0112100255", main.device.Password)
+        Assert.True(main.Enabled)
+        Assert.False(settings.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub Job10_ForgottenPassword_ShowsTheSignsSerialKey()
+        Using sign As New Sign(key:="AB12-CD34")
+            Save("")
+            Dim main As frmMain = Start()
+            Raise(main.btnExit, "OnKeyDown", F1)
+            Dim message As String = Run(Sub() main.btnForgotPass.PerformClick()).Single()
+            Assert.Contains("Serial Key: - AB12-CD34 -", message)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Job11_ChangeLogo_IsKeptForTheNextStart()
+        Dim picture As String = Path.Combine(Path.GetTempPath(), "logo.png")
+        Using logo As New Bitmap(7, 5)
+            logo.Save(picture)
+        End Using
+        Try
+            Dim main As frmMain = Start()
+            Run(Sub() Raise(main.PictureBoxCompanyLogo, "OnDoubleClick", EventArgs.Empty),
+                Sub(f)
+                    f.ActiveControl.Text = picture
+                    f.AcceptButton.PerformClick()
+                End Sub)
+            Assert.Equal(New Size(7, 5), main.PictureBoxCompanyLogo.BackgroundImage.Size)
+            CloseWindows()
+            GasPriceManager.My.MySettings.Default.Reload()
+            Assert.Equal(New Size(7, 5), Start().PictureBoxCompanyLogo.BackgroundImage.Size)
+        Finally
+            GasPriceManager.My.MySettings.Default.BitmapPath = ""
+            GasPriceManager.My.MySettings.Default.Save()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Job12_ExitAndReload_KeepsLabelsPortAndPassword()
+        Using sign As New Sign("01020304")
+            Save("01020304", Label("DIESEL", "1.459", "01"))
+            ' Application.Exit leaves its thread's next modal loop ended at once, so it runs on a thread of its own.
+            Dim exiting As New Threading.Thread(Sub()
+                                                    Dim main As frmMain = Start()
+                                                    CType(Labels(main).Single().Controls(4), NumericUpDown).Value = 1.5D
+                                                    CType(Labels(main).Single().Controls(0), CheckBox).Checked = True
+                                                    main.btnExit.PerformClick()
+                                                End Sub)
+            exiting.Start()
+            exiting.Join()
+            sign.WaitFor("connection closed")
+            Dim reloaded As frmMain = Start()
+            Dim saved As frmDeviceConfiguration = frmMain.myDevices.Cast(Of frmDeviceConfiguration).Single()
+            Assert.Equal("DIESEL", saved.dev_description)
+            Assert.Equal(CStr(1.5D), saved.dev_GasPrice)
+            Assert.True(saved.dev_Blank)
+            Assert.Equal("01", saved.dev_communicationDevices(0).gasAddress)
+            Assert.Equal("01020304", reloaded.device.Password)
+            Assert.Equal("1", reloaded.device.PortNumber)
+            Assert.True(reloaded.device.Connected)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Job13_DragTopBar_MovesTheWindow()
+        Dim main As frmMain = Start()
+        Dim before As Point = main.Location
+        Cursor.Position = New Point(400, 300)
+        Raise(main.PanelTop, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+        Cursor.Position = New Point(430, 320)
+        Raise(main.PanelTop, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, 0, 0, 0))
+        Raise(main.PanelTop, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+        Assert.Equal(before + New Size(30, 20), main.Location)
+    End Sub
+
+    <Fact>
+    Public Sub Job14_ChangeSignPassword_OnlyTheNewOneOpensIt()
+        Using sign As New Sign("01020304")
+            Dim device As New clsDevice With {.Password = "01020304"}
+            Assert.Empty(Run(Sub() device.setPassword("0A0B0C0D")))
+            sign.WaitFor("password saved: ""0A0B0C0D""")
+            Assert.False(New clsDevice With {.Password = "01020304"}.connectDevice(True, True))
+            Assert.True(New clsDevice With {.Password = "0A0B0C0D"}.connectDevice(True, True))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Job15_TestConnection_OverRF()
+        Dim device As New clsDevice With {.RFCommunication = True, .BTCommunication = False}
+        Using sign As New Sign()
+            Assert.True(device.testDeviceConnection(True))
+            sign.WaitFor("outside a frame: +++")
+            sign.WaitFor("outside a frame: ATS2=1")
+            sign.WaitFor("connection closed")
+        End Using
+        Assert.False(device.testDeviceConnection(True))
+    End Sub
+
+    <Fact>
+    Public Sub Job16_ReadFileFromSign()
+        Dim files As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "signfiles")).FullName
+        File.WriteAllText(Path.Combine(files, "PRICES.TXT"), "DIESEL 1.459")
+        Using sign As New Sign(files:=files)
+            Dim device As New clsDevice
+            device.justOpenCommunication(True)
+            Assert.Equal("DIESEL 1.459WNFFFF" & ChrW(4), device.readFileFromDevice("PRICES.TXT"))
+            sign.WaitFor("file PRICES.TXT sent")
+        End Using
+    End Sub
+End Class

@@ -1,0 +1,109 @@
+''' <summary>The rules, branches and error paths that the jobs rest on.</summary>
+Public Class RuleTests
+    Implements IDisposable
+
+    Private Const SOH As Char = ChrW(1), STX As Char = ChrW(2), EOT As Char = ChrW(4)
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        CloseWindows()
+    End Sub
+
+    <Fact>
+    Public Sub Start_WithoutLoaderFileOrSign_ShowsTheMessagesAndAnEmptyList()
+        Dim messages As List(Of String) = Nothing
+        Dim main As frmMain = Start(messages)
+        Assert.Equal(3, messages.Count)
+        Assert.Contains("loader.tmp", messages(0))
+        Assert.Equal("Οι συσκεύες δε μπορούν να φορτωθούν.", messages(1))
+        Assert.Equal("Unable to open COM1", messages(2))
+        Assert.Empty(Labels(main))
+        Assert.False(main.device.Connected)
+    End Sub
+
+    <Fact>
+    Public Sub Start_WithWrongPassword_SaysSoAndStaysDisconnected()
+        Using sign As New Sign("01020304")
+            Save("99999999", Label("DIESEL", "1.459", "01"))
+            Dim messages As List(Of String) = Nothing
+            Dim main As frmMain = Start(messages)
+            Assert.Equal({"Λάθος κωδικός"}, messages)
+            Assert.False(main.device.Connected)
+            sign.WaitFor("handshake with password ""99999999"": refused")
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SetDateAndTime_WithoutSign_SaysItFailed()
+        Dim main As frmMain = Start()
+        Raise(main.btnExit, "OnKeyDown", New KeyEventArgs(Keys.F1))
+        Dim messages As List(Of String) = Run(Sub() main.btnUpdateDateTime.PerformClick())
+        Assert.Equal({"Unable to open COM1", "Ο ορισμός απέτυχε. Παρακαλώ προσπαθήστε ξανα."}, messages)
+    End Sub
+
+    <Fact>
+    Public Sub CheckSum_AddsStxAndEtx_AndIsPaddedToFourHexDigits()
+        Dim device As New clsDevice
+        Assert.Equal("E6", device.calcCheckSum("RNA"))
+        Assert.Equal("00E6", device.convHex("E6", 4))
+        Assert.Equal("12345", device.convHex("12345", 4))
+    End Sub
+
+    <Fact>
+    Public Sub DeviceConfiguration_BuildsHexPasswordAndAddress_Pass3First()
+        Using dialog As New frmDeviceConfiguration
+            dialog.Show()
+            Dim settings As Control.ControlCollection = dialog.TabControl1.TabPages(0).Controls(0).Controls
+            CType(settings(3), NumericUpDown).Value = 1
+            CType(settings(2), NumericUpDown).Value = 2
+            CType(settings(1), NumericUpDown).Value = 3
+            CType(settings(0), NumericUpDown).Value = 255
+            CType(settings(6), NumericUpDown).Value = 12
+            CType(settings(5), CheckBox).Checked = False
+            dialog.btnClose.PerformClick()
+            Dim display As clsDevice = dialog.dev_communicationDevices(0)
+            Assert.Equal("010203FF", display.Password)
+            Assert.Equal("0C", display.gasAddress)
+            Assert.False(display.BTCommunication)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub GasPriceLabel_FlashingAndBlankExcludeEachOther()
+        Save("", Label("DIESEL", "1.459", "01"))
+        Dim shown As GroupBox = Labels(Start()).Single()
+        Dim blank As CheckBox = shown.Controls(0), flashing As CheckBox = shown.Controls(1)
+        flashing.Checked = True
+        Assert.False(blank.Enabled)
+        Assert.True(frmMain.myDevices(0).dev_Flashing)
+        Assert.Equal(Color.Red, shown.Controls(4).BackColor)
+        flashing.Checked = False
+        Assert.True(blank.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub ReadFromDevice_TimesOutWhenTheSignIsSilent()
+        Using sign As New Sign()
+            Dim device As New clsDevice With {.Timeout = "200"}
+            device.justOpenCommunication(True)
+            ' The sign answers no Sf frame.
+            Dim silent As Exception = Assert.Throws(Of Exception)(Function() device.readFromDevice(SOH & "Z00" & STX & "Sf01S1.000" & EOT))
+            Assert.Equal("Timeout error", silent.Message)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ClassRs232_ReadsMinusOneOnTimeout_AndWritesOnlyWhenOpen()
+        Dim port As New ClassRs232
+        Assert.Equal("Please initialize and open port before using this method", Assert.ThrowsAny(Of Exception)(Sub() port.Write("PO")).Message)
+        Assert.Equal("Unable to open COM9", Assert.ThrowsAny(Of Exception)(Sub() port.Open("9", 9600, 8, ClassRs232.DataParity.Parity_None, 1, 512, 200)).Message)
+        Using sign As New Sign()
+            port.Open("1", 9600, 8, ClassRs232.DataParity.Parity_None, 1, 512, 200)
+            Assert.Equal(-1, port.Read(1))
+            Assert.Equal(0, port.InputStream(0))
+            port.Write(SOH & "Z00" & STX & "PO" & EOT)
+            Assert.Equal(1, port.Read(1))
+            Assert.Equal(2, port.InputStream(0))
+            port.Close()
+        End Using
+    End Sub
+End Class

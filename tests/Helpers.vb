@@ -58,9 +58,10 @@ Public Module Program
 
     ''' <summary>
     ''' Runs the action; each message box that opens meanwhile is closed and its text returned, and
-    ''' each other modal dialog is handed to answer, which closes it.
+    ''' each other modal dialog is handed to answer, which closes it (closed at once without one).
     ''' </summary>
     Public Function Run(ByVal action As Action, Optional ByVal answer As Action(Of Form) = Nothing) As List(Of String)
+        If answer Is Nothing Then answer = Sub(f) f.Close()
         Dim texts As New List(Of String)
         Dim seen As New HashSet(Of Form)
         Using timer As New Timer With {.Interval = 100}

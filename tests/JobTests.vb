@@ -54,12 +54,19 @@ Public Class JobTests
                 dialog.btnNewPriceLabel.PerformClick()
                 dialog.btnNewPriceLabel.PerformClick()
                 dialog.btnDeletePriceLabel.PerformClick()
-                CType(dialog.TabControl1.TabPages(1).Controls(0).Controls(6), NumericUpDown).Value = 2
+                ' The second tab's address and password parts, from the first control of its page.
+                Dim settings As Control.ControlCollection = dialog.TabControl1.TabPages(1).Controls(0).Controls
+                CType(settings(6), NumericUpDown).Value = 12
+                CType(settings(3), NumericUpDown).Value = 1
+                CType(settings(2), NumericUpDown).Value = 2
+                CType(settings(1), NumericUpDown).Value = 3
+                CType(settings(0), NumericUpDown).Value = 255
                 dialog.btnClose.PerformClick()
             End Sub)
         Assert.Equal("UNLEADED 95", Labels(main).Single().Controls(5).Text)
         Dim added As frmDeviceConfiguration = frmMain.myDevices(0)
-        Assert.Equal({"01", "02"}, added.dev_communicationDevices.Where(Function(d) d IsNot Nothing).Select(Function(d) d.gasAddress))
+        Assert.Equal({"01", "0C"}, added.dev_communicationDevices.Where(Function(d) d IsNot Nothing).Select(Function(d) d.gasAddress))
+        Assert.Equal("010203FF", added.dev_communicationDevices(1).Password)
     End Sub
 
     <Fact>
@@ -182,12 +189,16 @@ Public Class JobTests
     Public Sub Job12_ExitAndReload_KeepsLabelsPortAndPassword()
         Using sign As New Sign("01020304")
             Save("01020304", Label("DIESEL", "1.459", "01"))
-            ' Application.Exit leaves its thread's next modal loop ended at once, so it runs on a thread of its own.
+            ' Runs the window in a message loop of its own, as My.Application does, which Application.Exit ends.
             Dim exiting As New Threading.Thread(Sub()
-                                                    Dim main As frmMain = Start()
-                                                    CType(Labels(main).Single().Controls(4), NumericUpDown).Value = 1.5D
-                                                    CType(Labels(main).Single().Controls(0), CheckBox).Checked = True
-                                                    main.btnExit.PerformClick()
+                                                    frmMain.myDevices.Clear()
+                                                    Dim main As frmMain = GasPriceManager.My.MyProject.Forms.frmMain
+                                                    AddHandler main.Shown, Sub()
+                                                                               CType(Labels(main).Single().Controls(4), NumericUpDown).Value = 1.5D
+                                                                               CType(Labels(main).Single().Controls(0), CheckBox).Checked = True
+                                                                               main.btnExit.PerformClick()
+                                                                           End Sub
+                                                    Run(Sub() Application.Run(main))
                                                 End Sub)
             exiting.Start()
             exiting.Join()

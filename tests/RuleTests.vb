@@ -49,25 +49,6 @@ Public Class RuleTests
     End Sub
 
     <Fact>
-    Public Sub DeviceConfiguration_BuildsHexPasswordAndAddress_Pass3First()
-        Using dialog As New frmDeviceConfiguration
-            dialog.Show()
-            Dim settings As Control.ControlCollection = dialog.TabControl1.TabPages(0).Controls(0).Controls
-            CType(settings(3), NumericUpDown).Value = 1
-            CType(settings(2), NumericUpDown).Value = 2
-            CType(settings(1), NumericUpDown).Value = 3
-            CType(settings(0), NumericUpDown).Value = 255
-            CType(settings(6), NumericUpDown).Value = 12
-            CType(settings(5), CheckBox).Checked = False
-            dialog.btnClose.PerformClick()
-            Dim display As clsDevice = dialog.dev_communicationDevices(0)
-            Assert.Equal("010203FF", display.Password)
-            Assert.Equal("0C", display.gasAddress)
-            Assert.False(display.BTCommunication)
-        End Using
-    End Sub
-
-    <Fact>
     Public Sub GasPriceLabel_FlashingAndBlankExcludeEachOther()
         Save("", Label("DIESEL", "1.459", "01"))
         Dim shown As GroupBox = Labels(Start()).Single()

@@ -86,7 +86,7 @@ Module SignStandIn
             Case body.StartsWith("SDM")
                 Show("clock daylight saving " & body.Substring(3))
             Case body = "GK1"
-                Show("serial key asked")
+                Show("serial key asked, answered """ & key & """")
                 Reply(ChrW(2) & "GK1" & key & ChrW(3) & ChrW(4))
             Case body.StartsWith("SK1")
                 newPassword = body.Substring(3)

@@ -10,6 +10,7 @@ Public Class RuleTests
 
     <Fact>
     Public Sub Start_WithoutLoaderFileOrSign_ShowsTheMessagesAndAnEmptyList()
+        IO.File.Delete(Loader)
         Dim messages As List(Of String) = Nothing
         Dim main As frmMain = Start(messages)
         Assert.Equal(3, messages.Count)

@@ -257,7 +257,7 @@ Public Class JobTests
         Using sign As New Sign(files:=files)
             Dim device As New clsDevice
             device.justOpenCommunication(True)
-            Assert.Equal("DIESEL 1.459WNFFFF" & ChrW(4), device.readFileFromDevice("PRICES.TXT"))
+            Assert.Equal("DIESEL 1.459WNFFFF" & ControlChars.EOT, device.readFileFromDevice("PRICES.TXT"))
             sign.WaitFor("file PRICES.TXT sent")
         End Using
     End Sub

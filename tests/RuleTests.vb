@@ -2,8 +2,6 @@
 Public Class RuleTests
     Implements IDisposable
 
-    Private Const SOH As Char = ChrW(1), STX As Char = ChrW(2), EOT As Char = ChrW(4)
-
     Public Sub Dispose() Implements IDisposable.Dispose
         CloseWindows()
     End Sub
@@ -68,7 +66,7 @@ Public Class RuleTests
             Dim device As New clsDevice With {.Timeout = "200"}
             device.justOpenCommunication(True)
             ' The sign answers no Sf frame.
-            Dim silent As Exception = Assert.Throws(Of Exception)(Function() device.readFromDevice(SOH & "Z00" & STX & "Sf01S1.000" & EOT))
+            Dim silent As Exception = Assert.Throws(Of Exception)(Function() device.readFromDevice(ControlChars.SOH & "Z00" & ControlChars.STX & "Sf01S1.000" & ControlChars.EOT))
             Assert.Equal("Timeout error", silent.Message)
         End Using
     End Sub
@@ -82,7 +80,7 @@ Public Class RuleTests
             port.Open("1", 9600, 8, ClassRs232.DataParity.Parity_None, 1, 512, 200)
             Assert.Equal(-1, port.Read(1))
             Assert.Equal(0, port.InputStream(0))
-            port.Write(SOH & "Z00" & STX & "PO" & EOT)
+            port.Write(ControlChars.SOH & "Z00" & ControlChars.STX & "PO" & ControlChars.EOT)
             Assert.Equal(1, port.Read(1))
             Assert.Equal(2, port.InputStream(0))
             port.Close()

@@ -117,19 +117,22 @@ Imports System.Threading
                 Dim rt As Integer
                 Dim ExitAns As String
                 rt = 5
-                Do
-                    ExitAns = readFromDevice(exitPacket)
-                    Thread.Sleep(400)
-                    If ExitAns.IndexOf("" & Chr(2) & "P0" & Chr(3) & "") >= 0 Then
-                        Exit Do
-                    End If
-                    rt = rt - 1
-                    If rt = 0 Then
-                        Exit Do
-                    End If
-                Loop
-                If Portclosing Then m_CommPort.Close()
-                Connected = False
+                Try
+                    Do
+                        ExitAns = readFromDevice(exitPacket)
+                        Thread.Sleep(400)
+                        If ExitAns.IndexOf("" & Chr(2) & "P0" & Chr(3) & "") >= 0 Then
+                            Exit Do
+                        End If
+                        rt = rt - 1
+                        If rt = 0 Then
+                            Exit Do
+                        End If
+                    Loop
+                Finally
+                    If Portclosing Then m_CommPort.Close()
+                    Connected = False
+                End Try
             Case Else
         End Select
     End Sub
@@ -160,10 +163,11 @@ Imports System.Threading
     End Sub
 
     Public Sub justCloseCommunication()
-        'just closes the communication line
+        'just closes the communication line, which ends any connection
         Select Case ConnectionType
             Case "Comm Port"
                 m_CommPort.Close()
+                Connected = False
             Case Else
         End Select
     End Sub
@@ -443,6 +447,7 @@ Imports System.Threading
 
             'saving EEPROM....
             writeToDevice(saveSettings)
+            Password = newPassword
             Thread.Sleep(500)
             Application.DoEvents()
             Thread.Sleep(500)
@@ -457,7 +462,7 @@ Imports System.Threading
             Application.DoEvents()
             justCloseCommunication()
         Catch ex As Exception
-
+            justCloseCommunication()
         End Try
     End Sub
 

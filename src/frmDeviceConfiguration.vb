@@ -68,6 +68,7 @@ Public Class frmDeviceConfiguration
 
     Private Sub frmDeviceConfiguration_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Location = dev_myLocation + dev_distance
+        TextBoxDescription.Text = dev_description
         ' Starts the dialog with one sign tab.
         btnNewPriceLabel_Click(sender, e)
     End Sub
@@ -95,14 +96,14 @@ Public Class frmDeviceConfiguration
             Dim j As Integer = 0
             While j <= TabControl1.TabCount - 1
                 ' Each index points into the first control of the page built by frmTabPage, so
-                ' reordering that template's controls changes which field is read. Non-numeric or
-                ' out-of-range text makes the Short conversion throw, and nothing here catches it.
-                Dim pass3 As Short = TabControl1.TabPages(j).Controls(0).Controls(3).Text
-                Dim pass2 As Short = TabControl1.TabPages(j).Controls(0).Controls(2).Text
-                Dim pass1 As Short = TabControl1.TabPages(j).Controls(0).Controls(1).Text
-                Dim pass0 As Short = TabControl1.TabPages(j).Controls(0).Controls(0).Text
-                Dim PORT As Short = TabControl1.TabPages(j).Controls(0).Controls(8).Text
-                Dim gasAddr As Short = TabControl1.TabPages(j).Controls(0).Controls(6).Text
+                ' reordering that template's controls changes which field is read. Each number box's
+                ' Value is read, so a field left empty or holding other text keeps its last number.
+                Dim pass3 As Short = CType(TabControl1.TabPages(j).Controls(0).Controls(3), NumericUpDown).Value
+                Dim pass2 As Short = CType(TabControl1.TabPages(j).Controls(0).Controls(2), NumericUpDown).Value
+                Dim pass1 As Short = CType(TabControl1.TabPages(j).Controls(0).Controls(1), NumericUpDown).Value
+                Dim pass0 As Short = CType(TabControl1.TabPages(j).Controls(0).Controls(0), NumericUpDown).Value
+                Dim PORT As Short = CType(TabControl1.TabPages(j).Controls(0).Controls(8), NumericUpDown).Value
+                Dim gasAddr As Short = CType(TabControl1.TabPages(j).Controls(0).Controls(6), NumericUpDown).Value
                 Dim BTCheck As CheckBox = TabControl1.TabPages(j).Controls(0).Controls(5)
                 Dim BT As Boolean = BTCheck.Checked
                 Dim dev As New clsDevice

@@ -6,9 +6,8 @@ Public Class frmDeviceSettings
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
         frmMain.device.PortNumber = NumericUpDownCommunicationPort.Value.ToString
-        ' Each part is zero-padded to at least two digits and joined, so 1,2,3,4 gives 01020304;
-        ' parts of 100 or more stay three digits long.
-        frmMain.device.Password = convHex(NumericUpDownPasswordPart1.Value, 2) + convHex(NumericUpDownPasswordPart2.Value, 2) + convHex(NumericUpDownPasswordPart3.Value, 2) + convHex(NumericUpDownPasswordPart4.Value, 2)
+        ' Each part is two hex digits and joined, as the add dialog does, so 1,2,3,255 gives 010203FF.
+        frmMain.device.Password = convHex(Hex(NumericUpDownPasswordPart1.Value), 2) + convHex(Hex(NumericUpDownPasswordPart2.Value), 2) + convHex(Hex(NumericUpDownPasswordPart3.Value), 2) + convHex(Hex(NumericUpDownPasswordPart4.Value), 2)
         Me.Close()
     End Sub
 
@@ -26,5 +25,10 @@ Public Class frmDeviceSettings
 
     Private Sub frmDeviceSettings_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         NumericUpDownCommunicationPort.Value = frmMain.device.PortNumber
+        ' The stored password's two-digit hex parts; none stored leaves zeros.
+        NumericUpDownPasswordPart1.Value = Val("&H" & Mid(frmMain.device.Password, 1, 2))
+        NumericUpDownPasswordPart2.Value = Val("&H" & Mid(frmMain.device.Password, 3, 2))
+        NumericUpDownPasswordPart3.Value = Val("&H" & Mid(frmMain.device.Password, 5, 2))
+        NumericUpDownPasswordPart4.Value = Val("&H" & Mid(frmMain.device.Password, 7, 2))
     End Sub
 End Class

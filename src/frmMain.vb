@@ -194,13 +194,6 @@ Public Class frmMain
 
         Try
 
-            If My.Settings.BitmapPath Is Nothing Or My.Settings.BitmapPath = "" Then
-                PictureBoxCompanyLogo.BackgroundImage = PictureBoxCompanyLogo.InitialImage
-            Else
-                Dim newpicture As New Bitmap(My.Settings.BitmapPath)
-                PictureBoxCompanyLogo.BackgroundImage = newpicture
-            End If
-
             'Read data from file.
             If deserializeScenario() Then
                 addLabels()
@@ -209,6 +202,14 @@ Public Class frmMain
 
             Else
                 MsgBox("Οι συσκεύες δε μπορούν να φορτωθούν.")
+            End If
+
+            ' The logo comes last: a missing picture throws, and the devices are loaded by then.
+            If My.Settings.BitmapPath Is Nothing Or My.Settings.BitmapPath = "" Then
+                PictureBoxCompanyLogo.BackgroundImage = PictureBoxCompanyLogo.InitialImage
+            Else
+                Dim newpicture As New Bitmap(My.Settings.BitmapPath)
+                PictureBoxCompanyLogo.BackgroundImage = newpicture
             End If
 
         Catch objException As Exception
@@ -292,6 +293,7 @@ Public Class frmMain
 
             MsgBox(mySentence & vbCrLf & "Serial Key: - " & myKey & " -", MsgBoxStyle.Information)
         Catch ex As Exception
+            device.justCloseCommunication()
             MsgBox("Σφάλμα κατά την ανάκτηση του χαμένου κωδικού.")
         End Try
     End Sub

@@ -61,12 +61,20 @@ Public Class JobTests
                 CType(settings(2), NumericUpDown).Value = 2
                 CType(settings(1), NumericUpDown).Value = 3
                 CType(settings(0), NumericUpDown).Value = 255
+                ' A field that the user leaves empty keeps its number.
+                settings(6).Controls.OfType(Of TextBox)().Single().Text = ""
                 dialog.btnClose.PerformClick()
             End Sub)
         Assert.Equal("UNLEADED 95", Labels(main).Single().Controls(5).Text)
         Dim added As frmDeviceConfiguration = frmMain.myDevices(0)
         Assert.Equal({"01", "0C"}, added.dev_communicationDevices.Where(Function(d) d IsNot Nothing).Select(Function(d) d.gasAddress))
         Assert.Equal("010203FF", added.dev_communicationDevices(1).Password)
+        ' Opened with a stored label, the dialog shows its description and keeps it.
+        Using stored As New frmDeviceConfiguration(Point.Empty, New clsDevice(255) {}, "DIESEL", False, False, "1.459", Point.Empty)
+            stored.Show()
+            stored.btnClose.PerformClick()
+            Assert.Equal("DIESEL", stored.dev_description)
+        End Using
     End Sub
 
     <Fact>
@@ -133,20 +141,19 @@ Public Class JobTests
 
     <Fact>
     Public Sub Job09_CommunicationSettings_KeepPortAndPassword()
+        Save("0A0B0C0D", Label("DIESEL", "1.459", "01"))
         Dim main As frmMain = Start()
         Raise(main.btnExit, "OnKeyDown", F1)
         main.btnCommSettings.PerformClick()
         Dim settings As frmDeviceSettings = GasPriceManager.My.MyProject.Forms.frmDeviceSettings
         Assert.True(settings.Visible)
         Assert.False(main.Enabled)
+        Assert.Equal({1D, 10D, 11D, 12D, 13D}, {settings.NumericUpDownCommunicationPort.Value, settings.NumericUpDownPasswordPart1.Value, settings.NumericUpDownPasswordPart2.Value, settings.NumericUpDownPasswordPart3.Value, settings.NumericUpDownPasswordPart4.Value})
         settings.NumericUpDownCommunicationPort.Value = 3
-        settings.NumericUpDownPasswordPart1.Value = 1
-        settings.NumericUpDownPasswordPart2.Value = 12
         settings.NumericUpDownPasswordPart3.Value = 100
-        settings.NumericUpDownPasswordPart4.Value = 255
         settings.btnOK.PerformClick()
         Assert.Equal("3", main.device.PortNumber)
-        Assert.Equal("0112100255", main.device.Password)
+        Assert.Equal("0A0B640D", main.device.Password)
         Assert.True(main.Enabled)
         Assert.False(settings.Visible)
     End Sub
@@ -179,6 +186,13 @@ Public Class JobTests
             CloseWindows()
             GasPriceManager.My.MySettings.Default.Reload()
             Assert.Equal(New Size(7, 5), Start().PictureBoxCompanyLogo.BackgroundImage.Size)
+            ' With the picture gone, the program says so and still loads the saved labels.
+            CloseWindows()
+            File.Delete(picture)
+            Save("", Label("DIESEL", "1.459", "01"))
+            Dim messages As List(Of String) = Nothing
+            Assert.Equal("DIESEL", Labels(Start(messages)).Single().Controls(5).Text)
+            Assert.Contains("Το λογότυπο της εταιρίας δεν υπάρχει", messages(0))
         Finally
             GasPriceManager.My.MySettings.Default.BitmapPath = ""
             GasPriceManager.My.MySettings.Default.Save()
@@ -233,6 +247,8 @@ Public Class JobTests
             Dim device As New clsDevice With {.Password = "01020304"}
             Assert.Empty(Run(Sub() device.setPassword("0A0B0C0D")))
             sign.WaitFor("password saved: ""0A0B0C0D""")
+            Assert.Empty(Run(Sub() Assert.True(device.syncTimeDate())))
+            sign.WaitFor("handshake with password ""0A0B0C0D"": accepted")
             Assert.False(New clsDevice With {.Password = "01020304"}.connectDevice(True, True))
             Assert.True(New clsDevice With {.Password = "0A0B0C0D"}.connectDevice(True, True))
         End Using

@@ -72,6 +72,23 @@ Public Class RuleTests
     End Sub
 
     <Fact>
+    Public Sub Disconnect_FromASilentSign_StillClosesThePort()
+        Using sign As New Sign()
+            Dim device As New clsDevice With {.Timeout = "200"}
+            Assert.True(device.connectDevice(True, True))
+            ' A stopped stand-in answers nothing, like a sign out of reach.
+            Process.Start("pkill", "-STOP -f SignStandIn.exe").WaitForExit()
+            Try
+                Assert.Equal("Timeout error", Assert.ThrowsAny(Of Exception)(Sub() device.disconnectDevice()).Message)
+            Finally
+                Process.Start("pkill", "-CONT -f SignStandIn.exe").WaitForExit()
+            End Try
+            Assert.False(device.Connected)
+            Assert.ThrowsAny(Of ApplicationException)(Function() m_CommPort.Read(1))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ClassRs232_ReadsMinusOneOnTimeout_AndWritesOnlyWhenOpen()
         Dim port As New ClassRs232
         Assert.Equal("Please initialize and open port before using this method", Assert.ThrowsAny(Of Exception)(Sub() port.Write("PO")).Message)

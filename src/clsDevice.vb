@@ -62,20 +62,20 @@ Imports System.Threading
 
 
     Public Function connectDevice(Optional ByVal PortOpening As Boolean = True, Optional ByVal noMessages As Boolean = False) As Boolean
-        Dim ErrCode As Integer
+        Dim delay As Integer
         Select Case ConnectionType
             Case "Comm Port"
                 Dim myBaudRate As Integer
                 Select Case True
                     Case BTCommunication
                         myBaudRate = BT_BaudRate
-                        ErrCode = 100
+                        delay = 100
                     Case RFCommunication
                         myBaudRate = RF_BaudRate
-                        ErrCode = 400
+                        delay = 400
                     Case Else
                         myBaudRate = Wired_BaudRate
-                        ErrCode = 100
+                        delay = 100
                 End Select
                 Dim password_Request As String
                 Dim password_Answer As String
@@ -87,7 +87,7 @@ Imports System.Threading
                     rt = 3
                     Do
                         password_Answer = readFromDevice(password_Request)
-                        Thread.Sleep(ErrCode)
+                        Thread.Sleep(delay)
                         If password_Answer.IndexOf("" & Chr(2) & "P1" & Chr(3) & "") >= 0 Then
                             'right password
                             Exit Do
@@ -174,17 +174,17 @@ Imports System.Threading
 
     Public Sub writeToDevice(ByVal writePacket As String)
 
-        Dim ErrCode As Integer
+        Dim delay As Integer
         Select Case True
             Case BTCommunication
-                ErrCode = 100
+                delay = 100
             Case RFCommunication
-                ErrCode = 400
+                delay = 400
             Case Else
-                ErrCode = 100
+                delay = 100
         End Select
 
-        Thread.Sleep(ErrCode)
+        Thread.Sleep(delay)
 
         Select Case ConnectionType
             Case "Comm Port"
@@ -195,17 +195,17 @@ Imports System.Threading
     End Sub
 
     Public Function readFileFromDevice(ByVal pathAndFilename As String, Optional ByVal command As String = "RN", Optional ByVal EndingFlag As String = "WNFFFF") As String
-        Dim ErrCode As Integer
+        Dim delay As Integer
         Select Case True
             Case BTCommunication
-                ErrCode = 100
+                delay = 100
             Case RFCommunication
-                ErrCode = 400
+                delay = 400
             Case Else
-                ErrCode = 100
+                delay = 100
         End Select
 
-        Thread.Sleep(ErrCode)
+        Thread.Sleep(delay)
 
         Dim response As String = ""
         Dim spliting As Boolean = False
@@ -249,17 +249,17 @@ Imports System.Threading
     End Function
 
     Public Function readFromDevice(ByVal AskPacket As String) As String
-        Dim ErrCode As Integer
+        Dim delay As Integer
         Select Case True
             Case BTCommunication
-                ErrCode = 100
+                delay = 100
             Case RFCommunication
-                ErrCode = 400
+                delay = 400
             Case Else
-                ErrCode = 100
+                delay = 100
         End Select
 
-        Thread.Sleep(ErrCode)
+        Thread.Sleep(delay)
 
 
         Dim response As New String("")
@@ -380,17 +380,17 @@ Imports System.Threading
     End Function
 
     Public Function syncTimeDate() As Boolean
-        Dim ErrCode As Integer
+        Dim delay As Integer
         Select Case True
             Case BTCommunication
-                ErrCode = 100
+                delay = 100
             Case RFCommunication
-                ErrCode = 400
+                delay = 400
             Case Else
-                ErrCode = 100
+                delay = 100
         End Select
 
-        Thread.Sleep(ErrCode)
+        Thread.Sleep(delay)
 
         Dim timeStr As String = "" & Chr(1) & "Z00" & Chr(2) & "SDT" & convHex(DateTime.Now.Hour, 2) & convHex(DateTime.Now.Minute, 2) & convHex(DateTime.Now.Second, 2) & Chr(4) & ""
         Dim dateStr As String = "" & Chr(1) & "Z00" & Chr(2) & "SDD" & convHex(DateTime.Now.Day, 2) & convHex(DateTime.Now.Month, 2) & convHex(DateTime.Now.Year, 4) & DateTime.Now.DayOfWeek & Chr(4) & ""
@@ -408,15 +408,15 @@ Imports System.Threading
             Application.DoEvents()
 
             writeToDevice(dateStr)
-            Thread.Sleep(ErrCode)
+            Thread.Sleep(delay)
             Application.DoEvents()
 
             writeToDevice(timeStr)
-            Thread.Sleep(ErrCode)
+            Thread.Sleep(delay)
             Application.DoEvents()
 
             writeToDevice(DSTstring)
-            Thread.Sleep(ErrCode)
+            Thread.Sleep(delay)
             Application.DoEvents()
             Return True
         Catch ex As Exception
@@ -425,17 +425,17 @@ Imports System.Threading
     End Function
 
     Public Sub setPassword(ByVal newPassword As String)
-        Dim ErrCode As Integer
+        Dim delay As Integer
         Select Case True
             Case BTCommunication
-                ErrCode = 100
+                delay = 100
             Case RFCommunication
-                ErrCode = 400
+                delay = 400
             Case Else
-                ErrCode = 100
+                delay = 100
         End Select
 
-        Thread.Sleep(ErrCode)
+        Thread.Sleep(delay)
 
         Try
 
@@ -443,7 +443,7 @@ Imports System.Threading
             Dim saveSettings As String = "" & Chr(1) & "Z" & Address & Chr(2) & "ES3" & Chr(4) & ""
             connectDevice()
             writeToDevice(changePassword)
-            Thread.Sleep(ErrCode)
+            Thread.Sleep(delay)
 
             'saving EEPROM....
             writeToDevice(saveSettings)

@@ -1,6 +1,6 @@
 ''' <summary>
 ''' The framing characters of the sign's protocol, which Visual Basic's own ControlChars lacks; they
-''' are the Chr(1) to Chr(4) that clsDevice writes.
+''' are Chr(1) to Chr(4).
 ''' </summary>
 Public Class ControlChars
     Public Const SOH As Char = ChrW(1)

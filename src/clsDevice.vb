@@ -83,12 +83,12 @@ Imports System.Threading
                 Try
                     If PortOpening Then m_CommPort.Open(PortNumber, myBaudRate, DataBits, ClassRs232.DataParity.Parity_None, StopBits, 512, Timeout)
                     Thread.Sleep(100)
-                    password_Request = "" & Chr(1) & "Z" & Address & Chr(2) & "PO" & Password & "" & Chr(4) & ""
+                    password_Request = ControlChars.SOH & "Z" & Address & ControlChars.STX & "PO" & Password & ControlChars.EOT
                     rt = 3
                     Do
                         password_Answer = readFromDevice(password_Request)
                         Thread.Sleep(delay)
-                        If password_Answer.IndexOf("" & Chr(2) & "P1" & Chr(3) & "") >= 0 Then
+                        If password_Answer.IndexOf(ControlChars.STX & "P1" & ControlChars.ETX) >= 0 Then
                             'right password
                             Exit Do
                         End If
@@ -113,7 +113,7 @@ Imports System.Threading
         Select Case ConnectionType
             Case "Comm Port"
                 Dim exitPacket As String
-                exitPacket = "" & Chr(1) & "Z" & Address & Chr(2) & "PC" & Chr(4) & ""
+                exitPacket = ControlChars.SOH & "Z" & Address & ControlChars.STX & "PC" & ControlChars.EOT
                 Dim rt As Integer
                 Dim ExitAns As String
                 rt = 5
@@ -121,7 +121,7 @@ Imports System.Threading
                     Do
                         ExitAns = readFromDevice(exitPacket)
                         Thread.Sleep(400)
-                        If ExitAns.IndexOf("" & Chr(2) & "P0" & Chr(3) & "") >= 0 Then
+                        If ExitAns.IndexOf(ControlChars.STX & "P0" & ControlChars.ETX) >= 0 Then
                             Exit Do
                         End If
                         rt = rt - 1
@@ -212,8 +212,8 @@ Imports System.Threading
         Dim asciichar As Char
         Dim tmr As Integer
         Dim StartingPacket As String
-        Dim myCheckSum As Object = calcCheckSum(command & pathAndFilename)
-        StartingPacket = "" & Chr(1) & "Z" & Address & Chr(2) & command & pathAndFilename & Chr(3) & convHex(myCheckSum, 4) & Chr(4) & ""
+        Dim myCheckSum As String = calcCheckSum(command & pathAndFilename)
+        StartingPacket = ControlChars.SOH & "Z" & Address & ControlChars.STX & command & pathAndFilename & ControlChars.ETX & convHex(myCheckSum, 4) & ControlChars.EOT
         Select Case ConnectionType
             Case "Comm Port"
                 m_CommPort.Write(StartingPacket)
@@ -225,14 +225,14 @@ Imports System.Threading
                     Catch ex As Exception
                     End Try
                     asciichar = Chr(m_CommPort.InputStream(0))
-                    If asciichar = "" Or asciichar = Chr(0) Then
+                    If asciichar = "" Or asciichar = vbNullChar Then
                         tmr = tmr - 100
                         Thread.Sleep(20)
                         If tmr < 0 Then
                             Throw New Exception("Timeout error")
                         End If
                     Else
-                        If asciichar = Chr(4) And spliting Then
+                        If asciichar = ControlChars.EOT And spliting Then
                             response = response & asciichar
                             Exit Do
                         Else
@@ -278,14 +278,14 @@ Imports System.Threading
                     Catch ex As Exception
                     End Try
                     asciichar = Chr(m_CommPort.InputStream(0))
-                    If asciichar = "" Or asciichar = Chr(0) Then
+                    If asciichar = "" Or asciichar = vbNullChar Then
                         tmr = tmr - 50
                         Thread.Sleep(50)
                         If tmr < 0 Then
                             Throw New Exception("Timeout error")
                         End If
                     Else
-                        If asciichar <> Chr(4) Then
+                        If asciichar <> ControlChars.EOT Then
                             tmr = Timeout
                             response = response & asciichar
                         Else
@@ -317,7 +317,7 @@ Imports System.Threading
                 sum = sum + b(i)
             Next
             ' include STX (Hex 02) and ETX (Hex 03)
-            sum = sum + Hex(2) + Hex(3)
+            sum = sum + AscW(ControlChars.STX) + AscW(ControlChars.ETX)
 
             Return Hex(sum)
 
@@ -344,7 +344,7 @@ Imports System.Threading
             If RFCommunication Then
                 Dim rfAddress As Int16
                 justOpenCommunication(noMessages)
-                writeToDevice("" & Chr(43) & Chr(43) & Chr(43) & "")
+                writeToDevice(Chr(43) & Chr(43) & Chr(43))
                 Thread.Sleep(100)
                 If CInt("&H" & Address) < 11 Then
                     rfAddress = 1
@@ -363,11 +363,11 @@ Imports System.Threading
                 ElseIf CInt("&H" & Address) < 81 Then
                     rfAddress = 8
                 End If
-                writeToDevice("ATS2=" & rfAddress & Chr(13) & Chr(10) & "")
+                writeToDevice("ATS2=" & rfAddress & vbCrLf)
                 Thread.Sleep(100)
-                writeToDevice("ATWR" & Chr(13) & Chr(10) & "")
+                writeToDevice("ATWR" & vbCrLf)
                 Thread.Sleep(100)
-                writeToDevice("ATCC" & Chr(13) & Chr(10) & "")
+                writeToDevice("ATCC" & vbCrLf)
                 Thread.Sleep(200)
                 justCloseCommunication()
             End If
@@ -392,8 +392,8 @@ Imports System.Threading
 
         Thread.Sleep(delay)
 
-        Dim timeStr As String = "" & Chr(1) & "Z00" & Chr(2) & "SDT" & convHex(DateTime.Now.Hour, 2) & convHex(DateTime.Now.Minute, 2) & convHex(DateTime.Now.Second, 2) & Chr(4) & ""
-        Dim dateStr As String = "" & Chr(1) & "Z00" & Chr(2) & "SDD" & convHex(DateTime.Now.Day, 2) & convHex(DateTime.Now.Month, 2) & convHex(DateTime.Now.Year, 4) & DateTime.Now.DayOfWeek & Chr(4) & ""
+        Dim timeStr As String = ControlChars.SOH & "Z00" & ControlChars.STX & "SDT" & convHex(DateTime.Now.Hour, 2) & convHex(DateTime.Now.Minute, 2) & convHex(DateTime.Now.Second, 2) & ControlChars.EOT
+        Dim dateStr As String = ControlChars.SOH & "Z00" & ControlChars.STX & "SDD" & convHex(DateTime.Now.Day, 2) & convHex(DateTime.Now.Month, 2) & convHex(DateTime.Now.Year, 4) & DateTime.Now.DayOfWeek & ControlChars.EOT
         Dim DSTstring As String
         Dim DSTpack As Char = "1"
         Select Case frmMain.DaylightSavingTime
@@ -402,7 +402,7 @@ Imports System.Threading
             Case True
                 DSTpack = "1"
         End Select
-        DSTstring = "" & Chr(1) & "Z00" & Chr(2) & "SDM" & DSTpack & Chr(4) & ""
+        DSTstring = ControlChars.SOH & "Z00" & ControlChars.STX & "SDM" & DSTpack & ControlChars.EOT
         Try
             If Connected = False Then connectDevice(True)
             Application.DoEvents()
@@ -439,8 +439,8 @@ Imports System.Threading
 
         Try
 
-            Dim changePassword As String = "" & Chr(1) & "Z" & Address & Chr(2) & "SK1" & newPassword & Chr(4) & ""
-            Dim saveSettings As String = "" & Chr(1) & "Z" & Address & Chr(2) & "ES3" & Chr(4) & ""
+            Dim changePassword As String = ControlChars.SOH & "Z" & Address & ControlChars.STX & "SK1" & newPassword & ControlChars.EOT
+            Dim saveSettings As String = ControlChars.SOH & "Z" & Address & ControlChars.STX & "ES3" & ControlChars.EOT
             connectDevice()
             writeToDevice(changePassword)
             Thread.Sleep(delay)

@@ -262,7 +262,7 @@ Imports System.Threading
         Thread.Sleep(delay)
 
 
-        Dim response As New String("")
+        Dim response As String = ""
         Dim asciichar As Char
         Dim tmr As Integer
 
@@ -329,7 +329,7 @@ Imports System.Threading
 
     Public Function convHex(ByVal val As String, ByVal dig As Integer) As String
         Try
-            Do While (val.Length.ToString < dig)
+            Do While (val.Length < dig)
                 val = "0" & val
             Loop
             Return val

@@ -126,7 +126,7 @@ Public Class frmDeviceConfiguration
     Function convHex(ByVal val As String, ByVal dig As Integer) As String
         Try
             ' Pads with leading zeros to dig characters and leaves longer strings unchanged.
-            While val.Length.ToString < dig
+            While val.Length < dig
                 val = "0" + val
             End While
             convHex = val

@@ -13,7 +13,7 @@ Public Class frmDeviceSettings
 
     Function convHex(ByVal val As String, ByVal dig As Integer) As String
         Try
-            While (val.Length.ToString < dig)
+            While (val.Length < dig)
                 val = "0" + val
             End While
 

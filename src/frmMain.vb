@@ -518,7 +518,7 @@ burnt_horizon:
 
                         ' A variable for handling temporaly our incoming information, initialized as empty
 
-                        Dim incomingInformation As String = New [String]("")
+                        Dim incomingInformation As String = ""
                         ' A try catch block catching the exception if something goes wrong
 
 

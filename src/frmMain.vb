@@ -161,7 +161,7 @@ Public Class frmMain
     End Sub
 
     'Set Button to change Picture and save the new path in Settings
-    Private Sub PictureBox1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBoxCompanyLogo.DoubleClick
+    Private Sub PictureBoxCompanyLogo_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBoxCompanyLogo.DoubleClick
         Try
             If OpenFileCompanyLogo.ShowDialog = Windows.Forms.DialogResult.OK Then
                 My.Settings.BitmapPath = OpenFileCompanyLogo.FileName
@@ -299,11 +299,11 @@ Public Class frmMain
     End Sub
 
     Private Sub clearArray()
-burnt_horizon:
+scanAgain:
         For i As Integer = 0 To myDevices.Count - 1
             If myDevices(i).tag = "D" Then
                 myDevices.RemoveAt(i)
-                GoTo burnt_horizon
+                GoTo scanAgain
             End If
         Next
     End Sub
@@ -478,8 +478,8 @@ burnt_horizon:
             Cursor = Cursors.WaitCursor
 
             For i = 0 To myDevices.Count - 1 'same as in list
-                Dim collection = CType(PanelLabels.Controls(i), GroupBox)
-                Dim deviceConfig = CType(myDevices(CInt(collection.Tag)), frmDeviceConfiguration)
+                Dim labelGroupBox = CType(PanelLabels.Controls(i), GroupBox)
+                Dim deviceConfig = CType(myDevices(CInt(labelGroupBox.Tag)), frmDeviceConfiguration)
                 'use it to temporaliy keep the information we need
                 Dim textToSend As String = ""
 
@@ -501,7 +501,7 @@ burnt_horizon:
                         flashFlag = "F"
                 End Select
 
-                If collection.Controls(4).ForeColor = Color.White And collection.Controls(4).BackColor = Color.Red Then
+                If labelGroupBox.Controls(4).ForeColor = Color.White And labelGroupBox.Controls(4).BackColor = Color.Red Then
 
                     ' We iterate once for each of the devices's register
                     For j As Integer = 0 To deviceConfig.dev_communicationDevices.Length - 1
@@ -534,8 +534,8 @@ burnt_horizon:
 
                         If incomingInformation.IndexOf(textToSend) > -1 Then
                             ' The device recieved the correct information
-                            collection.Controls(4).ForeColor = Color.Yellow
-                            collection.Controls(4).BackColor = Color.Black
+                            labelGroupBox.Controls(4).ForeColor = Color.Yellow
+                            labelGroupBox.Controls(4).BackColor = Color.Black
 
                             ' if the text(information sent) is not equal to incoming information 
                         Else

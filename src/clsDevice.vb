@@ -93,7 +93,7 @@ Imports System.Threading
                             Exit Do
                         End If
                         rt = rt - 1
-                        If rt = 0 Then Throw New Exception("Λάθος κωδικός")
+                        If rt = 0 Then Throw New Exception(mdb_WrongPassword)
                     Loop
 
                 Catch ex As Exception
@@ -229,7 +229,7 @@ Imports System.Threading
                         tmr = tmr - 100
                         Thread.Sleep(20)
                         If tmr < 0 Then
-                            Throw New Exception("Timeout error")
+                            Throw New Exception(mdb_TimeoutError)
                         End If
                     Else
                         If asciichar = ControlChars.EOT And spliting Then
@@ -282,7 +282,7 @@ Imports System.Threading
                         tmr = tmr - 50
                         Thread.Sleep(50)
                         If tmr < 0 Then
-                            Throw New Exception("Timeout error")
+                            Throw New Exception(mdb_TimeoutError)
                         End If
                     Else
                         If asciichar <> ControlChars.EOT Then

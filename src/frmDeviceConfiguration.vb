@@ -86,7 +86,7 @@ Public Class frmDeviceConfiguration
             ' With no tabs SelectedIndex is -1 and RemoveAt throws, which shows the message.
             TabControl1.TabPages.RemoveAt(TabControl1.SelectedIndex)
         Catch ex As Exception
-            MsgBox("Δεν υπάρχουν άλλες καρτέλες για αφαίρεση", MsgBoxStyle.Exclamation)
+            MsgBox(mdb_NoTabsToRemove, MsgBoxStyle.Exclamation)
         End Try
     End Sub
 

@@ -1,6 +1,6 @@
 Imports System.IO
 
-''' <summary>One test for each job of shared/JOBS.md, through the program's own forms and classes.</summary>
+''' <summary>One test for each of the program's jobs, through the program's own forms and classes.</summary>
 Public Class JobTests
     Implements IDisposable
 
@@ -11,7 +11,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job01_Start_ShowsSavedLabelsAndShakesHandsWithTheSign()
+    Public Sub Start_ShowsSavedLabelsAndShakesHandsWithTheSign()
         Using sign As New Sign("01020304")
             Save("01020304", Label("DIESEL", "1.459", "01"))
             Dim messages As List(Of String) = Nothing
@@ -27,7 +27,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job02_F1_SwitchesBetweenPricesAndSettingsMenu()
+    Public Sub F1_SwitchesBetweenPricesAndSettingsMenu()
         Save("", Label("DIESEL", "1.459", "01"))
         Dim main As frmMain = Start()
         Dim shown As GroupBox = Labels(main).Single()
@@ -44,7 +44,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job03_AddPriceLabel_WithATabForEachDisplay()
+    Public Sub AddPriceLabel_WithATabForEachDisplay()
         Dim main As frmMain = Start()
         Raise(main.btnExit, "OnKeyDown", F1)
         Run(Sub() main.ButtonAdd.PerformClick(),
@@ -78,7 +78,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job04_RemoveTab_WhenNoneIsLeft_SaysSo()
+    Public Sub RemoveTab_WhenNoneIsLeft_SaysSo()
         Using dialog As New frmDeviceConfiguration
             dialog.Show()
             Assert.Empty(Run(Sub() dialog.btnDeletePriceLabel.PerformClick()))
@@ -87,7 +87,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job05_DeleteLabel_RemovesItFromTheList()
+    Public Sub DeleteLabel_RemovesItFromTheList()
         Save("", Label("DIESEL", "1.459", "01"), Label("SUPER", "1.659", "02"))
         Dim main As frmMain = Start()
         Raise(main.btnExit, "OnKeyDown", F1)
@@ -97,7 +97,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job06_ChangePriceOrBlankIt_MarksTheLabelAsNotSent()
+    Public Sub ChangePriceOrBlankIt_MarksTheLabelAsNotSent()
         Save("", Label("DIESEL", "1.459", "01"))
         Dim main As frmMain = Start()
         Dim price As NumericUpDown = Labels(main).Single().Controls(4)
@@ -111,7 +111,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job07_SendChangedPrices_TheSignShowsThem()
+    Public Sub SendChangedPrices_TheSignShowsThem()
         Using sign As New Sign()
             Save("", Label("DIESEL", "1.459", "01", "02"), Label("SUPER", "1.659", "03"))
             Dim main As frmMain = Start()
@@ -127,7 +127,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job08_SetDateAndTime_TheSignClockFollowsThisComputer()
+    Public Sub SetDateAndTime_TheSignClockFollowsThisComputer()
         Using sign As New Sign()
             Save("")
             Dim main As frmMain = Start()
@@ -140,7 +140,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job09_CommunicationSettings_KeepPortAndPassword()
+    Public Sub CommunicationSettings_KeepPortAndPassword()
         Save("0A0B0C0D", Label("DIESEL", "1.459", "01"))
         Dim main As frmMain = Start()
         Raise(main.btnExit, "OnKeyDown", F1)
@@ -159,7 +159,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job10_ForgottenPassword_ShowsTheSignsSerialKey()
+    Public Sub ForgottenPassword_ShowsTheSignsSerialKey()
         Using sign As New Sign(key:="AB12-CD34")
             Save("")
             Dim main As frmMain = Start()
@@ -170,7 +170,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job11_ChangeLogo_IsKeptForTheNextStart()
+    Public Sub ChangeLogo_IsKeptForTheNextStart()
         Dim picture As String = Path.Combine(Path.GetTempPath(), "logo.png")
         Using logo As New Bitmap(7, 5)
             logo.Save(picture)
@@ -200,7 +200,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job12_ExitAndReload_KeepsLabelsPortAndPassword()
+    Public Sub ExitAndReload_KeepsLabelsPortAndPassword()
         Using sign As New Sign("01020304")
             Save("01020304", Label("DIESEL", "1.459", "01"))
             ' Runs the window in a message loop of its own, as My.Application does, which Application.Exit ends.
@@ -230,7 +230,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job13_DragTopBar_MovesTheWindow()
+    Public Sub DragTopBar_MovesTheWindow()
         Dim main As frmMain = Start()
         Dim before As Point = main.Location
         Cursor.Position = New Point(400, 300)
@@ -242,7 +242,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job14_ChangeSignPassword_OnlyTheNewOneOpensIt()
+    Public Sub ChangeSignPassword_OnlyTheNewOneOpensIt()
         Using sign As New Sign("01020304")
             Dim device As New clsDevice With {.Password = "01020304"}
             Assert.Empty(Run(Sub() device.setPassword("0A0B0C0D")))
@@ -255,7 +255,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job15_TestConnection_OverRF()
+    Public Sub TestConnection_OverRF()
         Dim device As New clsDevice With {.RFCommunication = True, .BTCommunication = False}
         Using sign As New Sign()
             Assert.True(device.testDeviceConnection(True))
@@ -267,7 +267,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job16_ReadFileFromSign()
+    Public Sub ReadFileFromSign()
         Dim files As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "signfiles")).FullName
         File.WriteAllText(Path.Combine(files, "PRICES.TXT"), "DIESEL 1.459")
         Using sign As New Sign(files:=files)

@@ -55,8 +55,8 @@ Public Class ClassRs232
     ''' </summary>
     Public Sub Write(ByVal Buffer As String)
         CheckOpen()
-        Dim abtTx As Byte() = Text.Encoding.GetEncoding(28591).GetBytes(Buffer)
-        m_Port.Write(abtTx, 0, abtTx.Length)
+        Dim bytes As Byte() = Text.Encoding.GetEncoding(28591).GetBytes(Buffer)
+        m_Port.Write(bytes, 0, bytes.Length)
     End Sub
 
     ''' <summary>

@@ -105,12 +105,11 @@ Public Class frmDeviceConfiguration
                 Dim PORT As Short = CType(TabControl1.TabPages(j).Controls(0).Controls(8), NumericUpDown).Value
                 Dim gasAddr As Short = CType(TabControl1.TabPages(j).Controls(0).Controls(6), NumericUpDown).Value
                 Dim BTCheck As CheckBox = TabControl1.TabPages(j).Controls(0).Controls(5)
-                Dim BT As Boolean = BTCheck.Checked
                 Dim dev As New clsDevice
                 dev.No = j
                 dev.PortNumber = PORT
                 dev.gasAddress = convHex(Hex(gasAddr), 2)
-                dev.BTCommunication = BT
+                dev.BTCommunication = BTCheck.Checked
                 ' Four values joined as two hex digits each, pass3 first: 1,2,3,255 gives
                 ' "010203FF". Values over 255 add extra digits.
                 dev.Password = convHex(Hex(pass3), 2) + convHex(Hex(pass2), 2) + convHex(Hex(pass1), 2) + convHex(Hex(pass0), 2)

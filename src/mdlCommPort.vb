@@ -49,9 +49,7 @@ Module mdlCommPort
 
         Try
 
-            Dim LatestByte As Integer
-
-            LatestByte = m_CommPort.Read(1)
+            m_CommPort.Read(1)
             ResponseString = ResponseString & (Chr(m_CommPort.InputStream(0)))
 
             ' Only one byte forms the reply; anything else waiting is discarded.
